@@ -1,0 +1,7 @@
+Module Program
+
+    Sub Main()
+        Application.Run(New Form1)
+    End Sub
+
+End Module
