@@ -707,6 +707,8 @@ Public Class Form1
     ''' ignored, so Application.Exit always runs.
     ''' </summary>
     Private Sub AnyForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' Application.Exit raises FormClosing again, and under Mono nothing stops it from recursing.
+        If e.CloseReason = CloseReason.ApplicationExitCall Then Exit Sub
         Try
             Do
                 Me.Top += 30
