@@ -10,7 +10,7 @@ Public Class Form1
     'American wheel clockwise from 00
     Dim RouletteWheel As String() = {"00", "27", "10", "25", "29", "12", "08", "19", _
                                      "31", "18", "06", "21", "33", "16", "04", "23", _
-                                     "35", "14", "02", "28", "09", "26", "30", "11", _
+                                     "35", "14", "02", "0", "28", "09", "26", "30", "11", _
                                      "07", "20", "32", "17", "05", "22", "34", "15", _
                                      "03", "24", "36", "13", "01"}
 
@@ -548,7 +548,7 @@ Public Class Form1
     ''' </summary>
     Private Function ResultIsInCombination(result As String, bet As String, expectedNumbers As Integer) As Boolean
 
-        Dim DashPosition As Integer = bet.IndexOf("-")
+        Dim DashPosition As Integer = bet.IndexOf("- ")
 
         If DashPosition < 0 Then Return False
 
