@@ -43,9 +43,10 @@ Public Class Form1Tests
         Loop
     End Sub
 
-    Private Function Member(name As String) As Object
-        Dim Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-        Return If(CObj(GetType(Form1).GetField(name, Flags)), GetType(Form1).GetMethod(name, Flags))
+    Private Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+
+    Private Function Wheel() As String()
+        Return DirectCast(GetType(Form1).GetField("RouletteWheel", Hidden).GetValue(Main), String())
     End Function
 
     Private Sub ChooseBet(prefix As String)
@@ -78,9 +79,8 @@ Public Class Form1Tests
         Assert.Equal("Balance: $999.00", Main.Label2.Text)
         RunUntil(Function() Main.Button1.Enabled)
 
-        Dim Wheel As String() = DirectCast(DirectCast(Member("RouletteWheel"), FieldInfo).GetValue(Main), String())
         Dim Result As String = Main.TextBox1.Text
-        Assert.Contains(Result, Wheel)
+        Assert.Contains(Result, Wheel())
         Dim Won As Boolean = Main.Label4.Text = "Last Number: " & Result & " - RED"
         Assert.Equal(If(Won, "Balance: $1001.00", "Balance: $999.00"), Main.Label2.Text)
         Assert.Equal(If(Won, "Roulette WIN", "Roulette"), Dialogs.Single().Text)
@@ -89,7 +89,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub SpinIsRefusedForTooHighStakeAndForNoBet()
-        Dim Balance As FieldInfo = DirectCast(Member("Balance"), FieldInfo)
+        Dim Balance As FieldInfo = GetType(Form1).GetField("Balance", Hidden)
         Balance.SetValue(Main, 50D)
         Main.ComboBox1.SelectedItem = "$100"
         Main.Button1.PerformClick()
@@ -127,8 +127,8 @@ Public Class Form1Tests
             {"Even", "02", "0", 1}, {"Low", "18", "19", 1}, {"High", "19", "18", 1},
             {"Dozen 2", "13", "25", 2}, {"Column 2", "35", "36", 2}, {"Split - 01,02", "02", "03", 17},
             {"Street - 34", "34", "33", 11}, {"Six-Line - 01", "01", "07", 5}, {"Corner - 01", "05", "03", 8}}
-        Dim IsWinningBet As MethodInfo = DirectCast(Member("IsWinningBet"), MethodInfo)
-        Dim GetPayout As MethodInfo = DirectCast(Member("GetPayout"), MethodInfo)
+        Dim IsWinningBet As MethodInfo = GetType(Form1).GetMethod("IsWinningBet", Hidden)
+        Dim GetPayout As MethodInfo = GetType(Form1).GetMethod("GetPayout", Hidden)
 
         For Row As Integer = 0 To Cases.GetUpperBound(0)
             ChooseBet(Cases(Row, 0))
@@ -137,10 +137,9 @@ Public Class Form1Tests
             Assert.Equal(CDec(Cases(Row, 3)), GetPayout.Invoke(Main, Nothing))
         Next
 
-        Dim Wheel As String() = DirectCast(DirectCast(Member("RouletteWheel"), FieldInfo).GetValue(Main), String())
-        Assert.Equal(38, Wheel.Distinct().Count())
-        Assert.Contains("0", Wheel)
-        Assert.Contains("00", Wheel)
+        Assert.Equal(38, Wheel().Distinct().Count())
+        Assert.Contains("0", Wheel())
+        Assert.Contains("00", Wheel())
     End Sub
 
     <Fact>
