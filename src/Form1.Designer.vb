@@ -33,7 +33,7 @@
         Me.Label4 = New System.Windows.Forms.Label()
         Me.Label5 = New System.Windows.Forms.Label()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
-        Me.NiFoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.InFoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.InformationToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.MenuStrip1.SuspendLayout()
         Me.SuspendLayout()
@@ -124,19 +124,19 @@
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NiFoToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.InFoToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(334, 24)
         Me.MenuStrip1.TabIndex = 9
         Me.MenuStrip1.Text = "MenuStrip1"
         '
-        'NiFoToolStripMenuItem
+        'InFoToolStripMenuItem
         '
-        Me.NiFoToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.InformationToolStripMenuItem})
-        Me.NiFoToolStripMenuItem.Name = "NiFoToolStripMenuItem"
-        Me.NiFoToolStripMenuItem.Size = New System.Drawing.Size(42, 20)
-        Me.NiFoToolStripMenuItem.Text = "InFo"
+        Me.InFoToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.InformationToolStripMenuItem})
+        Me.InFoToolStripMenuItem.Name = "InFoToolStripMenuItem"
+        Me.InFoToolStripMenuItem.Size = New System.Drawing.Size(42, 20)
+        Me.InFoToolStripMenuItem.Text = "InFo"
         '
         'InformationToolStripMenuItem
         '
@@ -182,7 +182,7 @@
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
-    Friend WithEvents NiFoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InFoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents InformationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
 End Class
