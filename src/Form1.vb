@@ -706,7 +706,7 @@ Public Class Form1
     ''' The animation runs on the UI thread and blocks it for 10 ms per step. Any exception is
     ''' ignored, so Application.Exit always runs.
     ''' </summary>
-    Private Sub AnyForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Application.Exit raises FormClosing again, and under Mono nothing stops it from recursing.
         If e.CloseReason = CloseReason.ApplicationExitCall Then Exit Sub
         Try
